@@ -15,6 +15,8 @@ public partial class LauncherForm  : System.Windows.Forms.Form
 		form.InitializeComponent();
 	}
 
+	System.ComponentModel.IContainer c;
+
 	protected override void Dispose(bool disposing)
 	{
 		if (disposing && this.c != null)
