@@ -6,7 +6,7 @@ public class LauncherTests
 {
 	const string MainProgram = @"C:/Program Files/MyTrayFolder2/Tray Folder.exe";
 
-	// Lays out a run folder as ./start does, with its own HOME so the stand-in's registry stays in it.
+	// Runs in the run folder with HOME there too, so the stand-in's registry stays in it.
 	static Process Start(string file, string arguments, string runFolder)
 	{
 		var info = new ProcessStartInfo(file, arguments) { WorkingDirectory = runFolder, UseShellExecute = false, RedirectStandardOutput = true };
@@ -20,6 +20,7 @@ public class LauncherTests
 		string bin = System.AppDomain.CurrentDomain.BaseDirectory;
 		string runFolder = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName());
 		Directory.CreateDirectory(runFolder);
+		// The main program's stand-in where the launcher looks for it, laid out as ./start does.
 		Start("install", "-D -m 755 \"" + Path.Combine(bin, "Tray Folder.exe") + "\" \"" + MainProgram + "\"", runFolder).WaitForExit();
 		Start("ln", "-s \"" + MainProgram + "\" \"" + MainProgram.Replace('/', '\\') + "\"", runFolder).WaitForExit();
 

@@ -5,6 +5,7 @@ Public Class ViewSettingsFormTests
 
 	Private ReadOnly TrayFolder As String
 	Private ReadOnly Recycle As String
+	Private ReadOnly HiddenRecycle As String
 	Private ReadOnly Settings As RegistryKey
 	Private Form As TrayFolderViewer.ViewSettingsForm
 
@@ -12,6 +13,7 @@ Public Class ViewSettingsFormTests
 		Environment.CurrentDirectory = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName
 		TrayFolder = "C:\Documents and Settings\" & Environment.UserName & "\" & Environment.UserName & "'s Tray Folder"
 		Recycle = TrayFolder & "\Recycle"
+		HiddenRecycle = Recycle & ".{645FF040-5081-101B-9F08-00AA002F954E}"
 		Directory.CreateDirectory(TrayFolder)
 		Registry.CurrentUser.DeleteSubKeyTree("Software\Titlebar\Tray Folder", False)
 		Settings = Registry.CurrentUser.CreateSubKey("Software\Titlebar\Tray Folder\Settings")
@@ -35,7 +37,7 @@ Public Class ViewSettingsFormTests
 		Settings.SetValue("vsfa", "1")
 		Settings.SetValue("vsfb", "0")
 		Settings.SetValue("vsfc", "1")
-		Directory.CreateDirectory(Recycle & ".{645FF040-5081-101B-9F08-00AA002F954E}")
+		Directory.CreateDirectory(HiddenRecycle)
 		Open()
 		Assert.Equal(1.0, Form.Opacity)
 		Assert.True(Form.DisableTrayIconCheckBox.Checked)
@@ -81,12 +83,11 @@ Public Class ViewSettingsFormTests
 		Directory.CreateDirectory(Recycle)
 		Open()
 		Form.HideRecyclerCheckBox.Checked = True
-		Dim Hidden As String = Recycle & ".{645FF040-5081-101B-9F08-00AA002F954E}"
 		Assert.False(Directory.Exists(Recycle))
-		Assert.True(IsReadOnly(Hidden))
+		Assert.True(IsReadOnly(HiddenRecycle))
 		Assert.Equal("1", Settings.GetValue("vsfc"))
 		Form.HideRecyclerCheckBox.Checked = False
-		Assert.False(IsReadOnly(Hidden))
+		Assert.False(IsReadOnly(HiddenRecycle))
 		Assert.Null(Settings.GetValue("vsfc"))
 	End Sub
 
