@@ -43,8 +43,8 @@ Friend Class ViewSettingsForm
 			IconEnabledPictureBox.Visible = False
 			
 			
-        ' The Settings key must already exist; each checkbox state is read from a value under it.
-        Dim Value As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\Titlebar\Tray Folder\Settings", True)
+        ' The Settings key is made if it is not there yet; each checkbox state is read from a value under it.
+        Dim Value As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.CreateSubKey("Software\Titlebar\Tray Folder\Settings")
 
         ' When vsfa is absent the checkbox keeps its designer default, unchecked.
         If Value.GetValue("vsfa") = Nothing Then
@@ -155,9 +155,10 @@ Friend Class ViewSettingsForm
 
         If Not fs.FolderExists(("C:\Documents and Settings\" & Sc & "\" & Sc & "'s Tray Folder\Recycle.{645FF040-5081-101B-9F08-00AA002F954E}")) And HideRecyclerCheckBox.Checked = True Then
             ' This suppresses errors for the rest of the handler, including the GetFolder calls
-            ' below.
+            ' below; if the rename fails, the handler ends with nothing hidden or recorded.
             On Error Resume Next
             Rename(("C:\Documents and Settings\" & Environment.UserName & "\" & Environment.UserName & "'s Tray Folder\Recycle"), "C:\Documents and Settings\" & Environment.UserName & "\" & Environment.UserName & "'s Tray Folder\Recycle.{645FF040-5081-101B-9F08-00AA002F954E}")
+            If Err.Number <> 0 Then Exit Sub
         End If
 
         If HideRecyclerCheckBox.Checked = True Then

@@ -48,6 +48,14 @@ Public Class ViewSettingsFormTests
 	End Sub
 
 	<Fact>
+	Public Sub OpenBeforeTheMainProgramEverRanMakesTheSettingsKey()
+		Registry.CurrentUser.DeleteSubKeyTree("Software\Titlebar\Tray Folder")
+		Open()
+		Form.DisableTrayIconCheckBox.Checked = True
+		Assert.Equal("1", Registry.CurrentUser.OpenSubKey("Software\Titlebar\Tray Folder\Settings").GetValue("vsfa"))
+	End Sub
+
+	<Fact>
 	Public Sub HideAndUnhideSetAndClearTheTrayFolderAttributes()
 		Open()
 		Form.HideMtfButton.PerformClick()
