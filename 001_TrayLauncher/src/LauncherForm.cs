@@ -8,32 +8,27 @@ public partial class LauncherForm  : System.Windows.Forms.Form
 
 	public LauncherForm()
 	{
-		TrayLauncher.LauncherForm form = this;
 		// Load is wired before InitializeComponent, so launching happens only once the window
 		// loads.
 		this.Load += new System.EventHandler(this.LauncherForm_Load);
-		form.InitializeComponent();
+		this.InitializeComponent();
 	}
 
-	System.ComponentModel.IContainer c;
+	System.ComponentModel.IContainer components;
 
 	protected override void Dispose(bool disposing)
 	{
-		if (disposing && this.c != null)
+		if (disposing && this.components != null)
 		{
-			this.c.Dispose();
+			this.components.Dispose();
 		}
 		base.Dispose(disposing);
 	}
 
 	void InitializeComponent()
 	{
-		TrayLauncher.LauncherForm scaledForm = this;
-		System.Drawing.Size size = new System.Drawing.Size(5, 13);
-		scaledForm.AutoScaleBaseSize = size;
-		TrayLauncher.LauncherForm sizedForm = this;
-		size = new System.Drawing.Size(128, 70);
-		sizedForm.ClientSize = size;
+		this.AutoScaleBaseSize = new System.Drawing.Size(5, 13);
+		this.ClientSize = new System.Drawing.Size(128, 70);
 		this.MaximizeBox = false;
 		this.MinimizeBox = false;
 		this.Name = "Form1";
