@@ -121,7 +121,7 @@ Friend Class ViewSettingsForm
 	End Sub
 	
 	
-	Private Sub CheckBox1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DisableTrayIconCheckBox.CheckedChanged
+	Private Sub DisableTrayIconCheckBox_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DisableTrayIconCheckBox.CheckedChanged
         If (DisableTrayIconCheckBox.Checked = True) Then
             Dim Key As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\Titlebar\Tray Folder\Settings", True)
             Key.SetValue("vsfa", "1")
@@ -134,7 +134,7 @@ Friend Class ViewSettingsForm
         End If
     End Sub
 	
-	Private Sub CheckBox2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AutoProtectCheckBox.CheckedChanged
+	Private Sub AutoProtectCheckBox_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AutoProtectCheckBox.CheckedChanged
         If (AutoProtectCheckBox.Checked = True) Then
             Dim Key As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\Titlebar\Tray Folder\Settings", True)
             Key.SetValue("vsfb", "1")
@@ -145,7 +145,7 @@ Friend Class ViewSettingsForm
         End If
     End Sub
 
-    Private Sub CheckBox3_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HideRecyclerCheckBox.CheckedChanged
+    Private Sub HideRecyclerCheckBox_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HideRecyclerCheckBox.CheckedChanged
         ' The Recycler can exist under either the plain name or the suffixed name.
         If Not fs.FolderExists(("C:\Documents and Settings\" & Sc & "\" & Sc & "'s Tray Folder\Recycle.{645FF040-5081-101B-9F08-00AA002F954E}")) And Not fs.FolderExists("C:\Documents and Settings\" & Sc & "\" & Sc & "'s Tray Folder\Recycle") Then
             MsgBox("The Recycler folder does not exist. Please run the 'Recycler', or the 'r2' Run command, in order to create the Recycler. Then run View Settings again.", vbOKOnly + vbExclamation)
@@ -185,7 +185,7 @@ Friend Class ViewSettingsForm
     ''' The timer is enabled at design time with a 35000 ms interval, so this runs once, 35 s after
     ''' creation.
     ''' </summary>
-    Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AutoProtectTimer.Tick
+    Private Sub AutoProtectTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AutoProtectTimer.Tick
         IconEnabledPictureBox.Visible = False
         IconDisabledPictureBox.Visible = False
         AutoProtectTimer.Enabled = False
