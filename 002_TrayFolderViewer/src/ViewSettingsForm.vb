@@ -1,7 +1,7 @@
 Imports System.Threading.Thread
 Friend Class ViewSettingsForm
 	Inherits System.Windows.Forms.Form
-	Dim Sc As String = Environment.UserName
+	Dim UserName As String = Environment.UserName
 	
 	Dim fs As New IWshRuntimeLibrary.FileSystemObject
 	Dim fold As Object
@@ -22,17 +22,17 @@ Friend Class ViewSettingsForm
         End If
         Me.Opacity = 0 'Set opacity to 0
         Me.Show() 'Show Me
-		Dim C As Integer = 1 'Create integer for loop
+		Dim i As Integer = 1 'Create integer for loop
 		Do 'Loop until done
             ' "/" is floating division, so opacity climbs 0.01, 0.02 ... 1.0 over 100 steps; "\"
             ' would keep it at 0 until the last step.
-            Me.Opacity = C / 100 'Set opacity to i/100 ( This makes the fade slowly rather than set opacity to 100% as soon as the form opens
+            Me.Opacity = i / 100 'Set opacity to i/100 ( This makes the fade slowly rather than set opacity to 100% as soon as the form opens
             ' X runs from -59 to 40 while Y stays 60, so the form slides in from the left edge.
-            Me.Location = New Point(C - 60, 60) 'Move the form
+            Me.Location = New Point(i - 60, 60) 'Move the form
 			' The loop runs on the UI thread, so without DoEvents no step would repaint.
 			System.Windows.Forms.Application.DoEvents() 'Do other events for faster screen refresh
-			C = C + 1 'Add to i
-		Loop Until C > 100 'Loop until i is 100
+			i = i + 1 'Add to i
+		Loop Until i > 100 'Loop until i is 100
 		Me.Opacity = 1 'Make sure Opacity is 100% so the form is completely visible
 		Me.Enabled = True
 			
@@ -44,13 +44,13 @@ Friend Class ViewSettingsForm
 			
 			
         ' The Settings key is made if it is not there yet; each checkbox state is read from a value under it.
-        Dim Value As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.CreateSubKey("Software\Titlebar\Tray Folder\Settings")
+        Dim SettingsKey As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.CreateSubKey("Software\Titlebar\Tray Folder\Settings")
 
         ' When vsfa is absent the checkbox keeps its designer default, unchecked.
-        If Value.GetValue("vsfa") = Nothing Then
+        If SettingsKey.GetValue("vsfa") = Nothing Then
 		Else
 			Dim KeyValueA As Object
-			KeyValueA = Value.GetValue("vsfa", False)
+			KeyValueA = SettingsKey.GetValue("vsfa", False)
 			If KeyValueA = 1 Then
                 DisableTrayIconCheckBox.Checked = True
             End If
@@ -59,13 +59,13 @@ Friend Class ViewSettingsForm
             End If
         End If
 
-        Dim Value2 As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\Titlebar\Tray Folder\Settings", True)
+        Dim SettingsKey2 As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\Titlebar\Tray Folder\Settings", True)
 
-        If Value2.GetValue("vsfb") = Nothing Then
+        If SettingsKey2.GetValue("vsfb") = Nothing Then
             AutoProtectCheckBox.Checked = False
         Else
 			Dim KeyValueB As Object
-			KeyValueB = Value2.GetValue("vsfb", False)
+			KeyValueB = SettingsKey2.GetValue("vsfb", False)
 			If KeyValueB = 1 Then
                 AutoProtectCheckBox.Checked = True
             End If
@@ -74,13 +74,13 @@ Friend Class ViewSettingsForm
             End If
         End If
 
-        Dim Value3 As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\Titlebar\Tray Folder\Settings", True)
+        Dim SettingsKey3 As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\Titlebar\Tray Folder\Settings", True)
 
-        If Value3.GetValue("vsfc") = Nothing Then
+        If SettingsKey3.GetValue("vsfc") = Nothing Then
             HideRecyclerCheckBox.Checked = False
         Else
 			Dim KeyValueC As Object
-			KeyValueC = Value3.GetValue("vsfc", False)
+			KeyValueC = SettingsKey3.GetValue("vsfc", False)
 			If KeyValueC = 1 Then
                 ' Setting Checked to True fires HideRecyclerCheckBox.CheckedChanged here, which
                 ' hides the folder or ends the program if the Recycler is missing.
@@ -147,13 +147,13 @@ Friend Class ViewSettingsForm
 
     Private Sub HideRecyclerCheckBox_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HideRecyclerCheckBox.CheckedChanged
         ' The Recycler can exist under either the plain name or the suffixed name.
-        If Not fs.FolderExists(("C:\Documents and Settings\" & Sc & "\" & Sc & "'s Tray Folder\Recycle.{645FF040-5081-101B-9F08-00AA002F954E}")) And Not fs.FolderExists("C:\Documents and Settings\" & Sc & "\" & Sc & "'s Tray Folder\Recycle") Then
+        If Not fs.FolderExists(("C:\Documents and Settings\" & UserName & "\" & UserName & "'s Tray Folder\Recycle.{645FF040-5081-101B-9F08-00AA002F954E}")) And Not fs.FolderExists("C:\Documents and Settings\" & UserName & "\" & UserName & "'s Tray Folder\Recycle") Then
             MsgBox("The Recycler folder does not exist. Please run the 'Recycler', or the 'r2' Run command, in order to create the Recycler. Then run View Settings again.", vbOKOnly + vbExclamation)
             MsgBox("It would be best to experiment with the 'Recycler' for a while, if you are not familiar with it,  before using this setting. View Settings will close when you click OK.", vbOKOnly + vbInformation)
             End
         End If
 
-        If Not fs.FolderExists(("C:\Documents and Settings\" & Sc & "\" & Sc & "'s Tray Folder\Recycle.{645FF040-5081-101B-9F08-00AA002F954E}")) And HideRecyclerCheckBox.Checked = True Then
+        If Not fs.FolderExists(("C:\Documents and Settings\" & UserName & "\" & UserName & "'s Tray Folder\Recycle.{645FF040-5081-101B-9F08-00AA002F954E}")) And HideRecyclerCheckBox.Checked = True Then
             ' This suppresses errors for the rest of the handler, including the GetFolder calls
             ' below; if the rename fails, the handler ends with nothing hidden or recorded.
             On Error Resume Next
@@ -162,16 +162,16 @@ Friend Class ViewSettingsForm
         End If
 
         If HideRecyclerCheckBox.Checked = True Then
-            fold = fs.GetFolder("C:\Documents and Settings\" & Sc & "\" & Sc & "'s Tray Folder\Recycle.{645FF040-5081-101B-9F08-00AA002F954E}")
+            fold = fs.GetFolder("C:\Documents and Settings\" & UserName & "\" & UserName & "'s Tray Folder\Recycle.{645FF040-5081-101B-9F08-00AA002F954E}")
             fold.Attributes = (-1)
 
             Dim Key As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\Titlebar\Tray Folder\Settings", True)
             Key.SetValue("vsfc", "1")
             Return
-        ElseIf Not fs.FolderExists(("C:\Documents and Settings\" & Sc & "\" & Sc & "'s Tray Folder\Recycle.{645FF040-5081-101B-9F08-00AA002F954E}")) Then
+        ElseIf Not fs.FolderExists(("C:\Documents and Settings\" & UserName & "\" & UserName & "'s Tray Folder\Recycle.{645FF040-5081-101B-9F08-00AA002F954E}")) Then
             Exit Sub
         Else
-            fold = fs.GetFolder("C:\Documents and Settings\" & Sc & "\" & Sc & "'s Tray Folder\Recycle.{645FF040-5081-101B-9F08-00AA002F954E}")
+            fold = fs.GetFolder("C:\Documents and Settings\" & UserName & "\" & UserName & "'s Tray Folder\Recycle.{645FF040-5081-101B-9F08-00AA002F954E}")
             fold.Attributes = (0)
 
             Dim Key As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\Titlebar\Tray Folder\Settings", True)
